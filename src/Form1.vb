@@ -509,7 +509,7 @@ Public Class Form1
 
     Function CopyDirectory(ByVal SourcePath As String, ByVal DestinationPath As String, ByVal overwriteexisting As Boolean)
         On Error Resume Next
-        My.Computer.FileSystem.MoveDirectory(SourcePath, DestinationPath, overwriteexisting)
+        My.Computer.FileSystem.CopyDirectory(SourcePath, DestinationPath, overwriteexisting)
         On Error Resume Next
     End Function
 
