@@ -112,7 +112,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        PictureBox2.Visible = True
+        Serverlist_Refresh()
     End Sub
 
     Private Sub RefreshServerListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshServerListToolStripMenuItem.Click

@@ -52,6 +52,23 @@ Partial Public Class LauncherTests
     End Sub
 
     <Fact>
+    Public Sub RefreshButtonAndMenu_LoadTheChangedList()
+        If InOwnProcess() Then Return
+        Dim form = Start()
+        Dim list = Path.Combine(StandData, "servers.xml")
+        IO.File.WriteAllText(list, IO.File.ReadAllText(list).Replace("Harbour Front", "Night Raid"))
+        form.Button10.PerformClick()
+        Assert.True(form.PictureBox2.Visible)
+        WaitFor(Function() Not form.PictureBox2.Visible)
+        Assert.Equal("Night Raid", form.DataGridView1.Rows(0).Cells(0).Value)
+        IO.File.WriteAllText(list, IO.File.ReadAllText(list).Replace("Night Raid", "Dawn Patrol"))
+        form.RefreshServerListToolStripMenuItem.PerformClick()
+        WaitFor(Function() Not form.PictureBox2.Visible)
+        Assert.Equal("Dawn Patrol", form.DataGridView1.Rows(0).Cells(0).Value)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub Login_GoesOnToJoinTheSelectedServer()
         If InOwnProcess() Then Return
         Dim form = Start()
