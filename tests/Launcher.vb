@@ -89,13 +89,14 @@ Partial Public Class LauncherTests
         Loop
     End Sub
 
-    Private Shared Function GameLog() As String
+    ' The lines of the game stand-in's log: one a start.
+    Private Shared Function GameLog() As String()
         Dim log = Path.Combine(Folder, "game.log")
-        Return If(IO.File.Exists(log), IO.File.ReadAllText(log), "")
+        Return If(IO.File.Exists(log), IO.File.ReadAllLines(log), {})
     End Function
 
     Private Shared Sub WaitForGame(line As String)
-        WaitFor(Function() GameLog().Contains(line & vbLf))
+        WaitFor(Function() GameLog().Contains(line))
     End Sub
 
     Private Shared Sub SelectRow(form As Form1, row As Integer)
@@ -111,6 +112,15 @@ Partial Public Class LauncherTests
         form.Login_Password.Text = password
         form.Button3.PerformClick()
     End Sub
+
+    ' Starts the launcher and logs in through Join on the first server, which starts the game.
+    Private Shared Function StartLoggedIn() As Form1
+        Dim form = Start()
+        SelectRow(form, 0)
+        LogIn(form, "Red Baron", "flyhigh")
+        WaitForGame(FirstServer)
+        Return form
+    End Function
 End Class
 
 ' The web stand-in (stubs/WebStub), on a free port, with data in a folder of its own.

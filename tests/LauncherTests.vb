@@ -2,6 +2,7 @@
 Partial Public Class LauncherTests
 
     Private Const BaronMD5 = "a9071fbe0379ea38bd6684c48de6e9f4"
+    Private Const FirstServer = "Game300 (default).exe +connect 127.0.0.1:27015 +netplayername ""Red Baron"" /multi"
 
     <Fact>
     Public Sub Start_RestoresSettingsAndShowsServerList()
@@ -75,7 +76,7 @@ Partial Public Class LauncherTests
         SelectRow(form, 0)
         LogIn(form, "Red Baron", "flyhigh")
         Assert.False(form.Loginbox.Visible)
-        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27015 +netplayername ""Red Baron"" /multi")
+        WaitForGame(FirstServer)
         form.Close()
     End Sub
 
@@ -120,17 +121,14 @@ Partial Public Class LauncherTests
         form.Button2.PerformClick()
         form.Button3.PerformClick()
         Assert.False(form.Loginbox.Visible)
-        WaitFor(Function() GameLog().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length = 2)
+        WaitFor(Function() GameLog().Length = 2)
         form.Close()
     End Sub
 
     <Fact>
     Public Sub Join_PasswordServer_PassesThePassword()
         If InOwnProcess() Then Return
-        Dim form = Start()
-        SelectRow(form, 0)
-        LogIn(form, "Red Baron", "flyhigh")
-        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27015 +netplayername ""Red Baron"" /multi")
+        Dim form = StartLoggedIn()
         SelectRow(form, 1)
         form.JoinServerToolStripMenuItem.PerformClick()
         WaitForGame("Game300 (default).exe +connect 127.0.0.1:27016 +netplayername ""Red Baron"" +password """" /multi")
@@ -154,12 +152,12 @@ Partial Public Class LauncherTests
         ' A game file that is missing: joining from a folder without the games.
         SelectRow(form, 0)
         LogIn(form, "Red Baron", "flyhigh")
-        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27015 +netplayername ""Red Baron"" /multi")
+        WaitForGame(FirstServer)
         Environment.CurrentDirectory = Path.GetTempPath()
         form.Button2.PerformClick()
         WaitFor(Function() Messages.Count = 6)
         Assert.StartsWith("Your ECW is either out of date, corrupt, missing.", Messages(5))
-        Assert.Single(GameLog().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Single(GameLog())
         form.Close()
     End Sub
 
@@ -175,14 +173,11 @@ Partial Public Class LauncherTests
     <Fact>
     Public Sub Logout_AsksForLoginAgain()
         If InOwnProcess() Then Return
-        Dim form = Start()
-        SelectRow(form, 0)
-        LogIn(form, "Red Baron", "flyhigh")
-        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27015 +netplayername ""Red Baron"" /multi")
+        Dim form = StartLoggedIn()
         form.LogoutToolStripMenuItem.PerformClick()
         form.Button2.PerformClick()
         Assert.True(form.Loginbox.Visible)
-        Assert.Single(GameLog().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Single(GameLog())
         form.Close()
     End Sub
 
