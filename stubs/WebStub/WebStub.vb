@@ -10,7 +10,7 @@ Module WebStub
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://*:" & port & "/")
         listener.Start()
-        Console.WriteLine("Web stand-in on 127.0.0.1:" & port)
+        Console.WriteLine("Web stand-in on port " & port)
         Do
             Dim context = listener.GetContext()
             Dim body = Answer(context.Request)
