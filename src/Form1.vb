@@ -58,6 +58,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        My.Computer.FileSystem.CurrentDirectory = Application.StartupPath
         Auto_update()
         Panel11.BringToFront()
         Me.Text = "Expansive Civilian Warfare Launcher " + Version
@@ -191,6 +192,7 @@ Public Class Form1
             'Create new Dataset and read the file into the set
             Dim ds As New DataSet
             ds.ReadXml(xmlFile)
+            xmlFile.Close()
 
             'Set the datagridview datasource to the first table in the dataset (Store).
             DataGridView1.DataSource = ds.Tables(0)
@@ -217,9 +219,9 @@ Public Class Form1
         Dim lol3
         If Login_Password.Text = lol = False Then
 
-            lol3 = PHP("http://ecw.example/admin/User/client/login.php", "POST", "ucusername=" + Login_Username.Text + "&ucpassword=" + MD5CalcString(Login_Password.Text))
+            lol3 = PHP("http://ecw.example/admin/User/client/login.php", "POST", "ucusername=" + WebUtility.UrlEncode(Login_Username.Text) + "&ucpassword=" + MD5CalcString(Login_Password.Text))
         Else
-            Dim pass As String = "ucusername=" + Login_Username.Text + "&ucpassword="
+            Dim pass As String = "ucusername=" + WebUtility.UrlEncode(Login_Username.Text) + "&ucpassword="
             lol3 = PHP("http://ecw.example/admin/User/client/login.php", "POST", pass & lol)
         End If
         If lol3 = "Successful" Then
@@ -316,6 +318,7 @@ Public Class Form1
                 Process.Start("Game" & view_distance & ".exe")
             End If
         Catch ex As Exception
+            MsgBox("Error: " & ex.Message)
         End Try
     End Sub
 
@@ -343,8 +346,9 @@ Public Class Form1
             Exit Sub
         End If
         If vpassowrd.tolower = "yes" Then
-            If vpass = "" Then
-                Launch_Game(myAccount, ip, online, distanceviewlist.Text, 0, 1, "")
+            vpass = InputBox("Password for " & servername & ":", "Join Server")
+            If vpass <> "" Then
+                Launch_Game(myAccount, ip, online, distanceviewlist.Text, 0, 1, vpass)
             End If
         Else
             Launch_Game(myAccount, ip, online, distanceviewlist.Text, 0, 1, 0)

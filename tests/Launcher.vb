@@ -11,6 +11,7 @@ Partial Public Class LauncherTests
     Private Shared WithEvents Dialogs As Timer
     Private Shared Messages As New List(Of String)
     Private Shared Answer As DialogResult = DialogResult.No
+    Private Shared Typed As String
 
     Public Sub New(stand As WebStand)
         Me.stand = stand
@@ -34,7 +35,7 @@ Partial Public Class LauncherTests
     End Function
 
     ' ECW.Tests.exe: runs the test that ECW_TEST names, from a known registry state and fresh
-    ' stand-in data, answering message boxes; leaves the registry clean.
+    ' stand-in data, answering message and input boxes; leaves the registry clean.
     <STAThread>
     Public Shared Function Main() As Integer
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
@@ -65,6 +66,12 @@ Partial Public Class LauncherTests
         For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
             Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
             box.DialogResult = Answer
+        Next
+        ' An input box: typed into, or cancelled while Typed is Nothing.
+        For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(f) f.GetType() Is GetType(Form)).ToList()
+            Messages.Add(box.Text)
+            box.Controls.OfType(Of TextBox)().Single().Text = Typed
+            box.DialogResult = If(Typed Is Nothing, DialogResult.Cancel, DialogResult.OK)
         Next
     End Sub
 

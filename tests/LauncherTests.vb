@@ -29,15 +29,14 @@ Partial Public Class LauncherTests
     Public Sub AutoUpdate_DeclinedOrFailed_LeavesLauncherInPlace()
         If InOwnProcess() Then Return
         IO.File.WriteAllText(Path.Combine(StandData, "version.txt"), "1.0.0.1AJ")
-        ' The update renames and replaces the launcher's own file: here a copy in a folder of its own.
-        Dim executable = Path.GetFileName(Application.ExecutablePath)
-        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "ecw-update-" & Guid.NewGuid().ToString("N"))).FullName
-        IO.File.WriteAllText(executable, "launcher")
+        ' The update renames and replaces the launcher's own file, in its folder: here ECW.Tests.exe.
+        Dim executable = Path.Combine(Folder, Path.GetFileName(Application.ExecutablePath))
+        Dim launcher = IO.File.ReadAllBytes(executable)
 
         Answer = DialogResult.No
         Start().Close()
         Assert.Equal({"An Update is recommend, version: 1.0.0.1AJ"}, Messages)
-        Assert.Equal("launcher", IO.File.ReadAllText(executable))
+        Assert.Equal(launcher, IO.File.ReadAllBytes(executable))
         Assert.False(IO.File.Exists(executable & ".old"))
 
         ' The stand-in offers no update2.exe: the download fails and the launcher is put back.
@@ -45,11 +44,10 @@ Partial Public Class LauncherTests
         Answer = DialogResult.Yes
         Dim form = Start()
         Assert.Equal({"An Update is recommend, version: 1.0.0.1AJ", "An error occured while updating! Attempting to revert", "Update Successfully Reverted."}, Messages)
-        Assert.Equal("launcher", IO.File.ReadAllText(executable))
+        Assert.Equal(launcher, IO.File.ReadAllBytes(executable))
         Assert.False(IO.File.Exists(executable & ".old"))
         Assert.True(form.Enabled)
         form.Close()
-        Directory.Delete(Environment.CurrentDirectory, True)
     End Sub
 
     <Fact>
@@ -126,12 +124,16 @@ Partial Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub Join_PasswordServer_PassesThePassword()
+    Public Sub Join_PasswordServer_AsksForThePassword()
         If InOwnProcess() Then Return
         Dim form = StartLoggedIn()
         SelectRow(form, 1)
         form.JoinServerToolStripMenuItem.PerformClick()
-        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27016 +netplayername ""Red Baron"" +password """" /multi")
+        Assert.Equal({"Join Server"}, Messages)
+        Assert.Single(GameLog())
+        Typed = "letmein"
+        form.JoinServerToolStripMenuItem.PerformClick()
+        WaitForGame("Game300 (default).exe +connect 127.0.0.1:27016 +netplayername ""Red Baron"" +password letmein /multi")
         form.Close()
     End Sub
 
