@@ -63,17 +63,17 @@ Public Class Form1
         Panel11.BringToFront()
         Me.Text = "Expansive Civilian Warfare Launcher " + Version
 
-        Dim lol = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\CytaFen\ECW", "Trans", 0)
-        If lol = 1 Then
+        Dim trans = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\CytaFen\ECW", "Trans", 0)
+        If trans = 1 Then
             CheckBox1.Checked = True
         End If
         Dim offline = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\CytaFen\ECW", "offline", "0")
         offline = Nothing
 
         If distanceviewlist.Items.Count > 0 Then
-            Dim lol1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\CytaFen\ECW", "DistanceView", 3)
-            distanceviewlist.SelectedIndex = lol1
-            lol1 = Nothing
+            Dim distanceView = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\CytaFen\ECW", "DistanceView", 3)
+            distanceviewlist.SelectedIndex = distanceView
+            distanceView = Nothing
         End If
         Dim ECWname = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "name", Nothing)
         Dim ECWpas = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "login_password", Nothing)
@@ -215,18 +215,18 @@ Public Class Form1
             MsgBox("Error username must be greather than 3 and less than 32", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        Dim lol = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "login_password", Nothing)
-        Dim lol3
-        If Login_Password.Text = lol = False Then
+        Dim savedPassword = My.Computer.Registry.GetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "login_password", Nothing)
+        Dim loginResult
+        If Login_Password.Text = savedPassword = False Then
 
-            lol3 = PHP("http://ecw.example/admin/User/client/login.php", "POST", "ucusername=" + WebUtility.UrlEncode(Login_Username.Text) + "&ucpassword=" + MD5CalcString(Login_Password.Text))
+            loginResult = PHP("http://ecw.example/admin/User/client/login.php", "POST", "ucusername=" + WebUtility.UrlEncode(Login_Username.Text) + "&ucpassword=" + MD5CalcString(Login_Password.Text))
         Else
             Dim pass As String = "ucusername=" + WebUtility.UrlEncode(Login_Username.Text) + "&ucpassword="
-            lol3 = PHP("http://ecw.example/admin/User/client/login.php", "POST", pass & lol)
+            loginResult = PHP("http://ecw.example/admin/User/client/login.php", "POST", pass & savedPassword)
         End If
-        If lol3 = "Successful" Then
+        If loginResult = "Successful" Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "name", Login_Username.Text)
-            If Login_Password.Text = lol = False Then
+            If Login_Password.Text = savedPassword = False Then
                 If LOGIN_REM_PASS.Checked = True Then
                     My.Computer.Registry.SetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "login_password", MD5CalcString(Login_Password.Text))
                 Else
@@ -238,9 +238,9 @@ Public Class Form1
             Loginbox.Visible = False
             Login_Password.Clear()
             JoinServerToolStripMenuItem.PerformClick()
-        ElseIf lol3 = "Successful (A)" Then
+        ElseIf loginResult = "Successful (A)" Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "name", Login_Username.Text)
-            If Login_Password.Text = lol = False Then
+            If Login_Password.Text = savedPassword = False Then
                 If LOGIN_REM_PASS.Checked = True Then
                     My.Computer.Registry.SetValue("HKEY_CURRENT_USER" & "\" & "Software\ECW\client", "login_password", MD5CalcString(Login_Password.Text))
                 Else
@@ -254,7 +254,7 @@ Public Class Form1
             JoinServerToolStripMenuItem.PerformClick()
         Else
             Login_Err.Visible = True
-            Login_Err.Text = lol3
+            Login_Err.Text = loginResult
             Login_Password.Clear()
         End If
 
@@ -328,34 +328,34 @@ Public Class Form1
             Exit Sub
         End If
         Dim ip
-        Dim vpassowrd
+        Dim haspassword
         Dim vpass
-        Dim online
+        Dim port
         Dim servername
         Dim row As DataGridViewRow
         If DataGridView1.SelectedRows.Count > 0 Then
             For Each row In DataGridView1.SelectedRows
                 ip = row.Cells(4).Value
-                online = row.Cells(5).Value
+                port = row.Cells(5).Value
                 servername = row.Cells(0).Value
-                vpassowrd = row.Cells(6).Value
+                haspassword = row.Cells(6).Value
             Next row
             row.Dispose()
         End If
         If servername = String.Empty Then
             Exit Sub
         End If
-        If vpassowrd.tolower = "yes" Then
+        If haspassword.tolower = "yes" Then
             vpass = InputBox("Password for " & servername & ":", "Join Server")
             If vpass <> "" Then
-                Launch_Game(myAccount, ip, online, distanceviewlist.Text, 0, 1, vpass)
+                Launch_Game(myAccount, ip, port, distanceviewlist.Text, 0, 1, vpass)
             End If
         Else
-            Launch_Game(myAccount, ip, online, distanceviewlist.Text, 0, 1, 0)
+            Launch_Game(myAccount, ip, port, distanceviewlist.Text, 0, 1, 0)
         End If
     End Sub
 
-    Dim lol = Nothing
+    Dim lastResponse = Nothing
     Function trimend(ByVal text, ByVal var)
         Dim str As String = text
         Dim chopstr As String
@@ -365,9 +365,9 @@ Public Class Form1
 
     Function wordquest(ByVal splitz, ByVal text, ByVal number) As String
         On Error Resume Next
-        Dim AstheWord() As String
-        AstheWord = Split(text, splitz)
-        wordquest = AstheWord(number)
+        Dim words() As String
+        words = Split(text, splitz)
+        wordquest = words(number)
         On Error Resume Next
 
     End Function
@@ -390,14 +390,14 @@ Public Class Form1
                 ' Get the response stream into a reader.
                 reader = New StreamReader(responseStream)
                 ' Read the whole contents and return as a string.
-                lol = reader.ReadToEnd()
+                lastResponse = reader.ReadToEnd()
             End Using
 
             request = Nothing
         Catch ex As System.Net.WebException
         End Try
 
-        Return lol
+        Return lastResponse
 
     End Function
     Function DecryptRJ256(ByVal prm_key As String, ByVal prm_iv As String, ByVal prm_text_to_decrypt As String)
