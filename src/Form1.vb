@@ -294,7 +294,7 @@ Public Class Form1
         End If
         Dim isECW As Boolean
         isECW = My.Computer.FileSystem.FileExists("Game" & view_distance & ".exe")
-        If isECW = 0 Then
+        If isECW = False Then
             MsgBox("Your ECW is either out of date, corrupt, missing. This can be caused by a misconfiguration of the view distance in the options menu or a bad install or outdated install to the game. Please double check your settings or reinstall ECW.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -304,14 +304,12 @@ Public Class Form1
                 Dim proc As New Process
                 proc.StartInfo.WorkingDirectory = (Application.StartupPath)
                 proc.StartInfo.FileName = "Game" & view_distance & ".exe"
-                name = Replace(name, Chr(34), "")
+                name = Replace(name, ControlChars.Quote, "")
                 If conn_password = "0" Then
-                    proc.StartInfo.Arguments = ("+connect " & ip & ":" & port & " " & "+netplayername " & Chr(34) & name & Chr(34) & " /multi")
+                    proc.StartInfo.Arguments = ("+connect " & ip & ":" & port & " " & "+netplayername " & ControlChars.Quote & name & ControlChars.Quote & " /multi")
                 Else
                     conn_password = conn_password.replace(" ", Nothing)
-                    proc.StartInfo.Arguments = ("+connect " & ip & ":" & port & " " & "+netplayername " & Chr(34) & name & Chr(34) & " " & "+password " & Chr(34) & conn_password & Chr(34) & " /multi")
-                    Dim lol As Object
-                    lol = "+connect " & ip & ":" & port & " " & "+netplayername " & Chr(34) & name & Chr(34) & " " & "+password " & Chr(34) & conn_password & Chr(34) & " /multi"
+                    proc.StartInfo.Arguments = ("+connect " & ip & ":" & port & " " & "+netplayername " & ControlChars.Quote & name & ControlChars.Quote & " " & "+password " & ControlChars.Quote & conn_password & ControlChars.Quote & " /multi")
                 End If
                 proc.Start()
             Else
