@@ -1,4 +1,4 @@
-' One test for each job of the launcher (../shared/JOBS.md), then the rules and error paths they rest on.
+' One test for each job of the launcher, then the rules and error paths they rest on.
 Partial Public Class LauncherTests
 
     Private Const BaronMD5 = "a9071fbe0379ea38bd6684c48de6e9f4"
